@@ -7,6 +7,11 @@ Public Class Map
     Public NoAccess() As NoAccessBlocks
     Private Shared MapSize As Size
 
+    Public Sub New(ByVal size As Size)
+        MapSize = size
+        ReDim heights(MapSize.Width * MapSize.Height - 1)
+    End Sub
+
     Public Enum MapType
         DAT
         XML

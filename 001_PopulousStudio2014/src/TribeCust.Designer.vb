@@ -27,6 +27,7 @@ Partial Class TribeCust
         Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SaveToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MapCheckerToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.LaunchToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.LaunchPopulousToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HardwareToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -132,7 +133,7 @@ Partial Class TribeCust
         '
         'FileToolStripMenuItem
         '
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SaveToolStripMenuItem, Me.ExitToolStripMenuItem})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SaveToolStripMenuItem, Me.MapCheckerToolStripMenuItem, Me.ExitToolStripMenuItem})
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
         Me.FileToolStripMenuItem.Size = New System.Drawing.Size(37, 20)
         Me.FileToolStripMenuItem.Text = "File"
@@ -142,6 +143,12 @@ Partial Class TribeCust
         Me.SaveToolStripMenuItem.Name = "SaveToolStripMenuItem"
         Me.SaveToolStripMenuItem.Size = New System.Drawing.Size(98, 22)
         Me.SaveToolStripMenuItem.Text = "Save"
+        '
+        'MapCheckerToolStripMenuItem
+        '
+        Me.MapCheckerToolStripMenuItem.Name = "MapCheckerToolStripMenuItem"
+        Me.MapCheckerToolStripMenuItem.Size = New System.Drawing.Size(142, 22)
+        Me.MapCheckerToolStripMenuItem.Text = "Map Checker"
         '
         'ExitToolStripMenuItem
         '
@@ -874,6 +881,7 @@ Partial Class TribeCust
     Friend WithEvents Red_Shaman_Picture As System.Windows.Forms.PictureBox
     Friend WithEvents SaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MapCheckerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LaunchToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LaunchPopulousToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HardwareToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

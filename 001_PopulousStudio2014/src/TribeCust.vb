@@ -1,5 +1,4 @@
 Imports Populous.Populous
-Imports Populous.Populous.memory
 Imports Populous.Populous.colors
 Imports System.Drawing
 Imports System.Diagnostics
@@ -314,6 +313,10 @@ Public Class TribeCust
         ' Colours are passed to Set in the order blue, red, yellow, green. Nothing is written
         ' until this menu item is used.
         BC.Set(blue, red, yellow, green)
+    End Sub
+
+    Private Sub MapCheckerToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles MapCheckerToolStripMenuItem.Click
+        My.Forms.OpenGL_Render.Show()
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles ExitToolStripMenuItem.Click

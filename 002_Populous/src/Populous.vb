@@ -247,9 +247,8 @@ Public Class Populous
             If My.Computer.FileSystem.FileExists(filepath) Then
                 Dim file As New System.IO.BinaryReader(New System.IO.FileStream(filepath, System.IO.FileMode.Open))
                 file.BaseStream.Position = position
-                ' BinaryReader.Read reads one character in the reader's encoding, not a raw byte.
-                ' It returns -1 at or past the end of the file.
-                val = file.Read()
+                ' Stream.ReadByte returns the raw byte, or -1 at or past the end of the file.
+                val = file.BaseStream.ReadByte()
                 file.Close()
             End If
             Return val
