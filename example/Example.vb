@@ -5,9 +5,9 @@ Module Example
     Sub Main()
         Dim game = Process.Start(Info.InstallPath & "\PopTB.exe")
         Dim mem As New memory(game) With {.gameMode = mode.Software}
-        Do Until mem.Speed = 12
+        Do
             Threading.Thread.Sleep(500)
-        Loop
+        Loop Until mem.Speed = 12
         mem.BlockBYRNE()
         Console.WriteLine("BlockBYRNE wrote " & BitConverter.ToString(mem.ReadProcessMemory(&H4AEA3F, 5UI)))
         mem.WriteInt8(&H8A4D04, 1)

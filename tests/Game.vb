@@ -27,10 +27,14 @@ Public Module Game
         Return b
     End Function
 
-    ''' <summary>Polls for up to ten seconds.</summary>
+    ''' <summary>Polls for up to ten seconds; a failed read of the game's memory counts as not yet.</summary>
     Public Function WaitFor(condition As Func(Of Boolean)) As Boolean
         For i = 1 To 100
-            If condition() Then Return True
+            Try
+                If condition() Then Return True
+            Catch ex As InvalidOperationException
+                ' A game that was only just started may not hold its memory yet.
+            End Try
             Threading.Thread.Sleep(100)
         Next
         Return False

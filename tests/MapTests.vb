@@ -37,6 +37,15 @@ Public Class MapTests
         Dim again As New Map(New Size(128, 128))
         again.Load(saved, Map.MapType.DAT)
         Assert.Equal(m.heights.Select(Function(p) p.Height), again.heights.Select(Function(p) p.Height))
+
+        ' Saved over the level it came from, whose objects and players follow the heights, the file stays the same.
+        Dim level = File.ReadAllBytes(saved)
+        For i = 32768 To level.Length - 1
+            level(i) = CByte(i Mod 251)
+        Next
+        File.WriteAllBytes(saved, level)
+        again.Save(saved, Map.MapType.DAT)
+        Assert.Equal(level, File.ReadAllBytes(saved))
     End Sub
 
     <Fact>

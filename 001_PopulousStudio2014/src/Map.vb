@@ -55,7 +55,7 @@ Public Class Map
     ''' </summary>
     Public Sub Load(filepath As String, filetypep As MapType)
         If filetypep = MapType.DAT Then
-            Dim brdr As New System.IO.BinaryReader(IO.File.Open(filepath, IO.FileMode.Open))
+            Using brdr As New System.IO.BinaryReader(IO.File.Open(filepath, IO.FileMode.Open))
             Dim x, y As Integer
             Dim z As Int16
             Dim count As Integer = 0
@@ -63,14 +63,14 @@ Public Class Map
             For x = 0 To MapSize.Height - 1
                 For y = 0 To MapSize.Width - 1
                     z = brdr.ReadUInt16()
-                    If count > 0 Then heights(count).ID = count + 1
+                    heights(count).ID = count + 1
                     heights(count).X = x
                     heights(count).Y = y
                     heights(count).Height = z
                     count += 1
                 Next
             Next
-            brdr.Close()
+            End Using
         ElseIf filetypep = MapType.XML Then
 
         ElseIf filetypep = MapType.CSV Then
@@ -116,8 +116,10 @@ Public Class Map
                 Next
             Next
 
-            ' Write(0) writes a four-byte Integer, so each loop can pass its target by up to three
-            ' bytes, and a loop whose target is already passed writes nothing.
+            ' Padding starts at the end of the file, so what an existing file holds after the
+            ' heights is kept. Write(0) writes a four-byte Integer, so each loop can pass its target
+            ' by up to three bytes, and a loop whose target is already passed writes nothing.
+            bw.Seek(0, IO.SeekOrigin.End)
             Do Until bw.BaseStream.Position >= 65535
                 bw.Write(0)
             Loop

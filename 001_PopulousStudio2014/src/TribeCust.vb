@@ -71,6 +71,7 @@ Public Class TribeCust
         'Change the slider if needed
         If Blue_Red_Slider.Value <> Blue_Red_NumBox.Value Then Blue_Red_Slider.Value = Blue_Red_NumBox.Value
         'Change the picture chosen
+        Blue_Shaman_Picture.Image.Dispose()
         Blue_Shaman_Picture.Image = My.Resources.Shaman_Blue
         ' Save writes this field, so every channel change has to pass through a handler like this
         ' one.
@@ -83,6 +84,7 @@ Public Class TribeCust
         'Change the slider if needed
         If Blue_Green_Slider.Value <> Blue_Green_NumBox.Value Then Blue_Green_Slider.Value = Blue_Green_NumBox.Value
         'Change the picture chosen
+        Blue_Shaman_Picture.Image.Dispose()
         Blue_Shaman_Picture.Image = My.Resources.Shaman_Blue
         blue.G = Blue_Green_NumBox.Value
         ReplaceWhiteInImage(Blue_Shaman_Picture, blue)
@@ -92,6 +94,7 @@ Public Class TribeCust
         'Change the slider if needed
         If Blue_Blue_Slider.Value <> Blue_Blue_NumBox.Value Then Blue_Blue_Slider.Value = Blue_Blue_NumBox.Value
         'Change the picture chosen
+        Blue_Shaman_Picture.Image.Dispose()
         Blue_Shaman_Picture.Image = My.Resources.Shaman_Blue
         blue.B = Blue_Blue_NumBox.Value
         ReplaceWhiteInImage(Blue_Shaman_Picture, blue)
@@ -134,6 +137,7 @@ Public Class TribeCust
         'Change the slider if needed
         If Red_Blue_Slider.Value <> Red_Blue_NumBox.Value Then Red_Blue_Slider.Value = Red_Blue_NumBox.Value
         'Change the picture chosen
+        Red_Shaman_Picture.Image.Dispose()
         Red_Shaman_Picture.Image = My.Resources.Shaman_Red
         red.B = Red_Blue_NumBox.Value
         ReplaceWhiteInImage(Red_Shaman_Picture, red)
@@ -143,6 +147,7 @@ Public Class TribeCust
         'Change the slider if needed
         If Red_Green_Slider.Value <> Red_Green_NumBox.Value Then Red_Green_Slider.Value = Red_Green_NumBox.Value
         'Change the picture chosen
+        Red_Shaman_Picture.Image.Dispose()
         Red_Shaman_Picture.Image = My.Resources.Shaman_Red
         red.G = Red_Green_NumBox.Value
         ReplaceWhiteInImage(Red_Shaman_Picture, red)
@@ -152,6 +157,7 @@ Public Class TribeCust
         'Change the slider if needed
         If Red_Red_Slider.Value <> Red_Red_NumBox.Value Then Red_Red_Slider.Value = Red_Red_NumBox.Value
         'Change the picture chosen
+        Red_Shaman_Picture.Image.Dispose()
         Red_Shaman_Picture.Image = My.Resources.Shaman_Red
         red.R = Red_Red_NumBox.Value
         ReplaceWhiteInImage(Red_Shaman_Picture, red)
@@ -189,6 +195,7 @@ Public Class TribeCust
         'Change the slider if needed
         If Yellow_Blue_Slider.Value <> Yellow_Blue_NumBox.Value Then Yellow_Blue_Slider.Value = Yellow_Blue_NumBox.Value
         'Change the picture chosen
+        Yellow_Shaman_Picture.Image.Dispose()
         Yellow_Shaman_Picture.Image = My.Resources.Shaman_Yellow
         yellow.B = Yellow_Blue_NumBox.Value
         ReplaceWhiteInImage(Yellow_Shaman_Picture, yellow)
@@ -198,6 +205,7 @@ Public Class TribeCust
         'Change the slider if needed
         If Yellow_Green_Slider.Value <> Yellow_Green_NumBox.Value Then Yellow_Green_Slider.Value = Yellow_Green_NumBox.Value
         'Change the picture chosen
+        Yellow_Shaman_Picture.Image.Dispose()
         Yellow_Shaman_Picture.Image = My.Resources.Shaman_Yellow
         yellow.G = Yellow_Green_NumBox.Value
         ReplaceWhiteInImage(Yellow_Shaman_Picture, yellow)
@@ -207,6 +215,7 @@ Public Class TribeCust
         'Change the slider if needed
         If Yellow_Red_Slider.Value <> Yellow_Red_NumBox.Value Then Yellow_Red_Slider.Value = Yellow_Red_NumBox.Value
         'Change the picture chosen
+        Yellow_Shaman_Picture.Image.Dispose()
         Yellow_Shaman_Picture.Image = My.Resources.Shaman_Yellow
         yellow.R = Yellow_Red_NumBox.Value
         ReplaceWhiteInImage(Yellow_Shaman_Picture, yellow)
@@ -232,6 +241,7 @@ Public Class TribeCust
         'Change the slider if needed
         If Green_Blue_Slider.Value <> Green_Blue_NumBox.Value Then Green_Blue_Slider.Value = Green_Blue_NumBox.Value
         'Change the picture chosen
+        Green_Shaman_Picture.Image.Dispose()
         Green_Shaman_Picture.Image = My.Resources.Shaman_Green
         green.B = Green_Blue_NumBox.Value
         ReplaceWhiteInImage(Green_Shaman_Picture, green)
@@ -241,6 +251,7 @@ Public Class TribeCust
         'Change the slider if needed
         If Green_Green_Slider.Value <> Green_Green_NumBox.Value Then Green_Green_Slider.Value = Green_Green_NumBox.Value
         'Change the picture chosen
+        Green_Shaman_Picture.Image.Dispose()
         Green_Shaman_Picture.Image = My.Resources.Shaman_Green
         green.G = Green_Green_NumBox.Value
         ReplaceWhiteInImage(Green_Shaman_Picture, green)
@@ -250,6 +261,7 @@ Public Class TribeCust
         'Change the slider if needed
         If Green_Red_Slider.Value <> Green_Red_NumBox.Value Then Green_Red_Slider.Value = Green_Red_NumBox.Value
         'Change the picture chosen
+        Green_Shaman_Picture.Image.Dispose()
         Green_Shaman_Picture.Image = My.Resources.Shaman_Green
         green.R = Green_Red_NumBox.Value
         ReplaceWhiteInImage(Green_Shaman_Picture, green)

@@ -23,7 +23,7 @@ Public Class Populous
         Public Shared InstallPath As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Bullfrog Productions Ltd\Populous: The Beginning", "InstallPath", "")
         Public Shared InstallDirectory As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Bullfrog Productions Ltd\Populous: The Beginning", "InstallDirectory", "")
         Public Shared InstallDrive As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Bullfrog Productions Ltd\Populous: The Beginning", "InstallDrive", "")
-        Public Shared Language As Integer = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Bullfrog Productions Ltd\Populous: The Beginning", "Language", "")
+        Public Shared Language As Integer = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Bullfrog Productions Ltd\Populous: The Beginning", "Language", 0)
         Public Shared MathmakerURL As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Bullfrog Productions Ltd\Populous: The Beginning", "Matchmaker URL", "")
         Public Shared Version As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Bullfrog Productions Ltd\Populous: The Beginning", "Version", "")
     End Structure
@@ -84,6 +84,7 @@ Public Class Populous
                         End If
                     Next
                 Catch
+                    file.Close()
                     Return False
                 End Try
                 file.Close()
@@ -400,9 +401,8 @@ Public Class Populous
         Public Function ReadProcessMemory(ByVal MemoryAddress As IntPtr, ByVal bytesToRead As UInteger) As Byte()
             Dim bytesRead As IntPtr = IntPtr.Zero
             Dim buffer As Byte() = New Byte(CInt(bytesToRead - 1)) {}
-            ' The API result is not checked. A failed read leaves the buffer zero-filled, so the
-            ' typed readers below then return 0.
-            ReadProcessMemory(proc.Handle, MemoryAddress, buffer, bytesToRead, bytesRead)
+            ' A failed read throws, so the typed readers below never return a zero-filled buffer.
+            If ReadProcessMemory(proc.Handle, MemoryAddress, buffer, bytesToRead, bytesRead) = 0 Then Throw New InvalidOperationException("The game's memory could not be read.")
             Return buffer
         End Function
         Public Function ReadInt8(ByVal address As IntPtr) As Byte
@@ -431,15 +431,13 @@ Public Class Populous
         End Function
 
         ''' <summary>
-        ''' Returns True whenever no managed exception occurs, even if the API call itself failed.
-        ''' True therefore does not mean the bytes reached the process.
+        ''' Returns False when the API call fails or throws, so True means the bytes reached the process.
         ''' </summary>
         Public Function WriteProcessMemory(ByVal address As IntPtr, ByVal bytes As Byte()) As Object
             Try
                 Dim bytesRead As IntPtr = New IntPtr(0)
-                Call WriteProcessMemory(proc.Handle, address, bytes, CType(bytes.Length, UInteger), bytesRead)
                 ' bytesRead receives the byte count the API reports, but it is not used.
-                Return True
+                Return WriteProcessMemory(proc.Handle, address, bytes, CType(bytes.Length, UInteger), bytesRead) <> 0
             Catch ex As Exception
                 Return False
             End Try
@@ -457,13 +455,12 @@ Public Class Populous
             WriteProcessMemory(address, bytes)
         End Sub
         ''' <summary>
-        ''' The wrapper above already catches exceptions, so this almost always returns True.
+        ''' Returns the wrapper's result: False when the write failed.
         ''' </summary>
         Public Function WriteInt8(ByVal address As IntPtr, ByVal val As Byte)
             Try
                 Dim bytes As Byte() = New Byte() {val}
-                WriteProcessMemory(address, bytes)
-                Return True
+                Return WriteProcessMemory(address, bytes)
             Catch ex As Exception
                 Return False
             End Try
@@ -471,8 +468,7 @@ Public Class Populous
         Public Function WriteInt16(ByVal address As IntPtr, ByVal val As Short) As Object
             Try
                 Dim bytes = BitConverter.GetBytes(val)
-                WriteProcessMemory(address, bytes)
-                Return True
+                Return WriteProcessMemory(address, bytes)
             Catch ex As Exception
                 Return False
             End Try
@@ -480,8 +476,7 @@ Public Class Populous
         Public Function WriteInt32(ByVal address As IntPtr, ByVal val As Integer) As Object
             Try
                 Dim bytes = BitConverter.GetBytes(val)
-                WriteProcessMemory(address, bytes)
-                Return True
+                Return WriteProcessMemory(address, bytes)
             Catch ex As Exception
                 Return False
             End Try
