@@ -6,7 +6,7 @@ Public Class FilesTests
         Dim path = IO.Path.GetTempFileName()
         File.WriteAllBytes(path, New Byte(3) {})
         Dim f As New files
-        f.WriteBtye(path, 200, 2)
+        f.WriteByte(path, 200, 2)
         Assert.Equal(200, f.ReadByte(path, 2))
         Assert.Equal(-1, f.ReadByte(path, 4))
         Assert.Null(f.ReadByte(path & ".missing", 0))

@@ -24,7 +24,7 @@ Public Class Populous
         Public Shared InstallDirectory As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Bullfrog Productions Ltd\Populous: The Beginning", "InstallDirectory", "")
         Public Shared InstallDrive As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Bullfrog Productions Ltd\Populous: The Beginning", "InstallDrive", "")
         Public Shared Language As Integer = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Bullfrog Productions Ltd\Populous: The Beginning", "Language", 0)
-        Public Shared MathmakerURL As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Bullfrog Productions Ltd\Populous: The Beginning", "Matchmaker URL", "")
+        Public Shared MatchmakerURL As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Bullfrog Productions Ltd\Populous: The Beginning", "Matchmaker URL", "")
         Public Shared Version As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Bullfrog Productions Ltd\Populous: The Beginning", "Version", "")
     End Structure
 #End Region
@@ -258,7 +258,7 @@ Public Class Populous
         ''' Does nothing when the file is missing. FileMode.Open keeps the existing contents, so
         ''' only the byte at the given position changes. A position past the end grows the file.
         ''' </summary>
-        Public Sub WriteBtye(ByVal filepath As String, ByVal value As Byte, ByVal position As Integer)
+        Public Sub WriteByte(ByVal filepath As String, ByVal value As Byte, ByVal position As Integer)
             If My.Computer.FileSystem.FileExists(filepath) Then
                 Dim file As New System.IO.BinaryWriter(New System.IO.FileStream(filepath, System.IO.FileMode.Open))
                 file.BaseStream.Position = position
@@ -314,11 +314,11 @@ Public Class Populous
         Public Structure player
             Dim tribe As Populous.tribe
             Dim time
-            Dim flightWwon
+            Dim fightsWon
             Dim fightsLost
-            Dim enemyFolloweredKilled
+            Dim enemyFollowersKilled
             Dim enemyBuildingsDestroyed
-            Dim enemyShamanLills
+            Dim enemyShamanKills
             Dim ownFollowersLost
             Dim ownBuildingsDestroyed
             Dim ownShamanDeaths

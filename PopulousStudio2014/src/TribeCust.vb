@@ -340,7 +340,7 @@ Public Class TribeCust
         ' end in one.
         GoodProc = System.Diagnostics.Process.Start(Info.InstallPath & "\D3DPopTB.exe")
         Dim BCL As New memory(GoodProc)
-        BCL.gameMode = mode.hardware
+        BCL.gameMode = mode.Hardware
         ' The tribe and camera options are set on BCL only after WatchGameStart returns.
         BCL.WatchGameStart()
         ' The indexes follow the combo item order Blue, Red, Yellow, Green. With no selection,
@@ -364,7 +364,7 @@ Public Class TribeCust
             .Start()
         End With
         Dim BCU As New memory(SoftProc)
-        BCU.gameMode = mode.software
+        BCU.gameMode = mode.Software
         ' Same ordering and index mapping as the hardware launch.
         BCU.WatchGameStart()
         If Launch_Option_Color.SelectedIndex = 0 Then BCU.tribe = tribe.blue
