@@ -104,7 +104,6 @@ Public Class Populous
         ''' </summary>
         Public Function GetTribeColor(ByVal t As tribe)
             Dim ReturnColor As RGB
-            Dim exists As Boolean = My.Computer.FileSystem.FileExists(Populous.Info.InstallPath & "\data\pal0-0.dat")
             Dim file As New System.IO.BinaryReader(New System.IO.FileStream(Populous.Info.InstallPath & "\data\pal0-0.dat", System.IO.FileMode.Open), System.Text.Encoding.Unicode)
             If t = tribe.blue Then
                 file.BaseStream.Position = 864
@@ -822,15 +821,14 @@ Public Class Populous
         End Sub
         ''' <summary>
         ''' Start is detected by resetting Speed to 0 and then polling once a second until the game
-        ''' sets it to 12 again. That is the same value as DefaultGameSpeed, written here as a
-        ''' literal. Any exception ends the thread silently.
+        ''' sets it to DefaultGameSpeed again. Any exception ends the thread silently.
         ''' </summary>
         Private Sub GameStartWatcher()
             Try
                 Speed = 0
                 Threading.Thread.Sleep(1000)
                 ' If gameMode is neither mode, Speed reads 0, so this waits until the game exits.
-                Do Until Speed = 12 OrElse proc.HasExited
+                Do Until Speed = DefaultGameSpeed OrElse proc.HasExited
                     Threading.Thread.Sleep(1000)
                 Loop
                 If proc.HasExited = False Then

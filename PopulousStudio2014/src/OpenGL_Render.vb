@@ -126,7 +126,7 @@ Public Class OpenGL_Render
                     GL.TexCoord2(1.0F, 0.0F)
                     GL.Vertex3(P.X, P.Y, 0)
                     i = New ListViewItem
-                    i.Text = P.X & "," & P.Y & " - " & CInt(P.Height) & " > 900, Failure."
+                    i.Text = P.X & "," & P.Y & " - " & P.Height & " > 900, Failure."
                     i.Group = ListView1.Groups("Land")
                     i.ForeColor = Color.Red
 
